@@ -3,7 +3,7 @@
 ''' </summary>
 Module ControlArray
     Public myCheckBoxen1() As CheckBox = {
-        frmMain_USB_REL_16.Checkbox1, frmMain_USB_REL_16.CheckBox2, frmMain_USB_REL_16.CheckBox3, frmMain_USB_REL_16.CheckBox4,
+        frmMain_USB_REL_16.CheckBox1, frmMain_USB_REL_16.CheckBox2, frmMain_USB_REL_16.CheckBox3, frmMain_USB_REL_16.CheckBox4,
         frmMain_USB_REL_16.CheckBox5, frmMain_USB_REL_16.CheckBox6, frmMain_USB_REL_16.CheckBox7, frmMain_USB_REL_16.CheckBox8
     }
     ''' <summary>

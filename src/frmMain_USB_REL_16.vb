@@ -1,6 +1,6 @@
 Public Class frmMain_USB_REL_16
     Inherits Form
-    Friend Checkbox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox16 As New CheckBox
+    Friend CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox16 As New CheckBox
     Friend txtch1, txtch2 As New TextBox
     Private port As New IO.Ports.SerialPort("COM1")
 
